@@ -189,6 +189,13 @@ Module Declarations
     ''' </summary>
     Public CHRWGT() As Integer = {480, 560, 480, 680, 350}
 
+    ''' <summary>
+    ''' The page counter's EEPROM answers at this I2C address and needs this many milliseconds
+    ''' after each written byte.
+    ''' </summary>
+    Public Const DELLADDR As Byte = &HA0
+    Public Const EEPROMDELAY As Integer = 5
+
     Public Const DELLLESEN As String = "Auslesen"
     Public Const DELLSCHREIB As String = "Beschreiben"
 

@@ -710,6 +710,71 @@ Partial Friend Class Mainform
         End If
     End Sub
 
+    ''' <summary>
+    ''' Asks the board for a time measurement. The answer is 6 bytes: a status byte (0 = no valid
+    ''' reading) and the time in picoseconds as 5 bytes, high byte first.
+    ''' </summary>
+    Private Function GetTMessung(ByVal Messart As Byte) As MessWert
+        Dim i As Integer
+        Dim ps As Double
 
+        Inputstr = MSComm1.Input
+        received = False
+        MSComm1.RThreshold = 6
+        MSComm1.Output = Chr(Messart)
+        While Not received And connected
+            Application.DoEvents()
+        End While
+        received = False
+
+        If Len(Inputstr) < 6 OrElse Asc(Mid(Inputstr, 1, 1)) = 0 Then
+            GetTMessung.OK = False
+        Else
+            For i = 2 To 6
+                ps = ps * 256 + Asc(Mid(Inputstr, i, 1))
+            Next
+            GetTMessung.OK = True
+            GetTMessung.Zeit = ps * 0.000000000001
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Scales a value to the label's number and unit prefix, with a decimal comma. Measured values
+    ''' get three decimals, standard values the two digits of the E12 series.
+    ''' </summary>
+    Private Function GetAZ(ByVal wert As Double, ByVal Messwert As Boolean) As AnzeigeWert
+        Dim Praefix() As String = {"p", "n", "u", "m", "", "k", "M", "G"}
+        Dim i As Integer = 4
+        Dim Zahl As Double = wert
+
+        If wert <> 0 Then
+            i = CInt(Math.Floor(Math.Log10(Math.Abs(wert)) / 3)) + 4
+            If i < 0 Then i = 0
+            If i > 7 Then i = 7
+            Zahl = wert / 1000 ^ (i - 4)
+        End If
+        GetAZ.Einheit = Praefix(i)
+        If Messwert Then
+            GetAZ.Wert = Zahl.ToString("0.000", Globalization.CultureInfo.GetCultureInfo("de-DE"))
+        Else
+            GetAZ.Wert = Zahl.ToString("0.#", Globalization.CultureInfo.GetCultureInfo("de-DE"))
+        End If
+    End Function
+
+    ''' <summary>
+    ''' The nearest value of the E12 series, scaled to the decade of wert.
+    ''' </summary>
+    Private Function GetStdWert(ByVal wert As Double) As Double
+        Dim E12() As Double = {1.0, 1.2, 1.5, 1.8, 2.2, 2.7, 3.3, 3.9, 4.7, 5.6, 6.8, 8.2, 10.0}
+        Dim Dekade, Naechster As Double
+
+        If wert <= 0 Then Return 0
+        Dekade = 10 ^ Math.Floor(Math.Log10(wert))
+        Naechster = E12(0)
+        For Each Std As Double In E12
+            If Math.Abs(wert / Dekade - Std) < Math.Abs(wert / Dekade - Naechster) Then Naechster = Std
+        Next
+        Return Naechster * Dekade
+    End Function
 
 End Class

@@ -641,6 +641,41 @@ Partial Class Mainform
         tmp = 2200 + (Rhset * 50000 / 128)
         Return tmp
     End Function
+    'Draws the measured points as a curve over the graph's picture, and keeps the scale for clicks
+    Private Sub DrawGraph(ByVal pkt() As XYset, ByVal Graph As PictureBox, ByVal Nr As Byte)
+        Dim MinX, MaxX, MinY, MaxY As Single
+        Dim rand As Byte = F_TTestGraph.rand
+        Dim i As Integer
+
+        MinX = pkt(0).X : MaxX = pkt(0).X
+        MinY = pkt(0).Y : MaxY = pkt(0).Y
+        For i = 1 To pkt.Length - 1
+            MinX = Math.Min(MinX, pkt(i).X) : MaxX = Math.Max(MaxX, pkt(i).X)
+            MinY = Math.Min(MinY, pkt(i).Y) : MaxY = Math.Max(MaxY, pkt(i).Y)
+        Next
+        If MaxX = MinX Then MaxX = MinX + 1
+        If MaxY = MinY Then MaxY = MinY + 1
+        F_TTestGraph.MinX(Nr) = MinX
+        F_TTestGraph.MinY(Nr) = MinY
+        F_TTestGraph.ScaleX(Nr) = (Graph.Width - 2 * rand) / (MaxX - MinX)
+        F_TTestGraph.ScaleY(Nr) = (Graph.Height - 2 * rand) / (MaxY - MinY)
+
+        Dim Bild As Bitmap
+        If Graph.Image Is Nothing Then
+            Bild = New Bitmap(Graph.Width, Graph.Height)
+        Else
+            Bild = New Bitmap(Graph.Image, Graph.Width, Graph.Height)
+        End If
+        Dim Punkte(pkt.Length - 1) As PointF
+        For i = 0 To pkt.Length - 1
+            Punkte(i).X = rand + (pkt(i).X - MinX) * F_TTestGraph.ScaleX(Nr)
+            Punkte(i).Y = Graph.Height - rand - (pkt(i).Y - MinY) * F_TTestGraph.ScaleY(Nr)
+        Next
+        Using g As Graphics = Graphics.FromImage(Bild)
+            g.DrawLines(Pens.Red, Punkte)
+        End Using
+        Graph.Image = Bild
+    End Sub
 #End Region
 
 #Region "Digital Tetsen Menüpage"
