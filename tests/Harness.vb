@@ -72,6 +72,8 @@ Public Module Harness
         Dim failure As Exception = Nothing
         Dim done As IAsyncResult = UiForm.BeginInvoke(Sub()
                                                           Try
+                                                              ' The program's users run a German Windows.
+                                                              Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
                                                               body()
                                                           Catch ex As Exception
                                                               failure = ex
@@ -99,6 +101,24 @@ Public Module Harness
     Public Sub Wait(seconds As Double)
         Pump(Function() False, seconds)
     End Sub
+
+    '''<summary>Runs the action once, after the given time, from the message loop.</summary>
+    Public Sub Later(seconds As Double, action As Action)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = CInt(seconds * 1000)}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               action()
+                           End Sub
+        t.Start()
+    End Sub
+
+    '''<summary>Starts the polling with the button, waits for the condition, stops it again.</summary>
+    Friend Function Poll(start As Button, condition As Func(Of Boolean)) As Boolean
+        start.PerformClick()
+        Dim seen As Boolean = Pump(condition)
+        If start.Text = "Stop" Then start.PerformClick()
+        Return seen
+    End Function
 
     Public Function Requests() As String()
         SyncLock Log
