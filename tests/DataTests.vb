@@ -1,10 +1,6 @@
 <Collection("Board")>
 Public Class DataTests
 
-    Private Shared Function PcFile(name As String) As String
-        Return Path.Combine(Application.StartupPath, name & ".dat")
-    End Function
-
     Private Shared Function Bytes(count As Integer, seed As Integer) As Byte()
         Dim data(count - 1) As Byte
         Call New Random(seed).NextBytes(data)
@@ -42,7 +38,7 @@ Public Class DataTests
                 Wait(0.3)
                 Assert.Equal({"EB"}, Requests())
 
-                F.T_File.Text = "sd"
+                F.T_File.Text = PcName("sd")
                 F.C_SDKarte.SelectedIndex = 1
                 F.B_SDExec.PerformClick()
                 Assert.Equal(File.ReadAllBytes(Path.Combine(card, "A.TXT")), File.ReadAllBytes(PcFile("sd_1")))
@@ -50,17 +46,17 @@ Public Class DataTests
                 Assert.False(File.Exists(PcFile("sd_3")))
 
                 File.WriteAllBytes(PcFile("cluster"), Bytes(600, 3))
-                F.T_File.Text = "cluster"
+                F.T_File.Text = PcName("cluster")
                 F.N_SDClust.Value = 4000000
                 F.C_SDKarte.SelectedIndex = 3
                 F.B_SDExec.PerformClick()
                 Assert.Equal("OK", F.L_Erg.Text)
-                F.T_File.Text = "cluster2"
+                F.T_File.Text = PcName("cluster2")
                 F.C_SDKarte.SelectedIndex = 2
                 F.B_SDExec.PerformClick()
                 Assert.Equal(Bytes(600, 3).Take(512).ToArray(), File.ReadAllBytes(PcFile("cluster2")))
 
-                F.T_File.Text = "csd"
+                F.T_File.Text = PcName("csd")
                 F.C_SDKarte.SelectedIndex = 4
                 F.B_SDExec.PerformClick()
                 Assert.Equal("OK", F.L_Erg.Text)
@@ -97,10 +93,10 @@ Public Class DataTests
                 Assert.Equal(&H5A, CInt(F.N_I2CDt.Value))
 
                 File.WriteAllBytes(PcFile("eeprom"), Bytes(256, 4))
-                F.T_File.Text = "eeprom"
+                F.T_File.Text = PcName("eeprom")
                 F.C_I2C.SelectedIndex = 3
                 F.B_I2CExec.PerformClick()
-                F.T_File.Text = "eeprom2"
+                F.T_File.Text = PcName("eeprom2")
                 F.C_I2C.SelectedIndex = 2
                 F.B_I2CExec.PerformClick()
                 Assert.Equal(Bytes(256, 4), File.ReadAllBytes(PcFile("eeprom2")))
@@ -115,11 +111,11 @@ Public Class DataTests
                 F.C_Dell.SelectedIndex = 1
                 Assert.Equal(PICMax.DELLSCHREIBHELP, F.L_Dell.Text)
                 File.WriteAllBytes(PcFile("dell"), Bytes(256, 5))
-                F.T_File.Text = "dell"
+                F.T_File.Text = PcName("dell")
                 F.B_DellExec.PerformClick()
                 F.C_Dell.SelectedIndex = 0
                 Assert.Equal(PICMax.DELLLESENHELP, F.L_Dell.Text)
-                F.T_File.Text = "dell2"
+                F.T_File.Text = PcName("dell2")
                 F.B_DellExec.PerformClick()
                 Assert.Equal(Bytes(256, 5), File.ReadAllBytes(PcFile("dell2")))
             End Sub)

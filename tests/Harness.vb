@@ -53,6 +53,8 @@ Public Class BoardFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not board.HasExited Then board.Kill()
+        Directory.SetCurrentDirectory(Path.GetTempPath())
+        Directory.Delete(Harness.Folder, True)
     End Sub
 End Class
 
@@ -82,6 +84,15 @@ Public Module Harness
         If Not done.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(120)) Then Throw New TimeoutException("UI thread hangs")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
+
+    '''<summary>The file box text that puts the program's file into the test folder.</summary>
+    Friend Function PcName(name As String) As String
+        Return Uri.UnescapeDataString(New Uri(Application.StartupPath & "/").MakeRelativeUri(New Uri(Path.Combine(Folder, name))).ToString())
+    End Function
+
+    Friend Function PcFile(name As String) As String
+        Return Path.Combine(Folder, name & ".dat")
+    End Function
 
     Public Sub SetPart(text As String)
         File.WriteAllText(Path.Combine(Folder, "part.txt"), text.Replace(";", vbLf))

@@ -76,7 +76,7 @@ Module Board
             Case &HF2 : SendWord(CapacitorCount(), False)
             Case &HF1 : Led()
             Case &HE8 : DiodeTest(ReadByte())
-            Case &HEA : Send(Tester.Measure(ReadByte(), ReadByte(), ReadByte(), Value("ttest"), Poti()))
+            Case &HEA : Send(Tester.Measure(ReadByte(), ReadByte(), ReadByte(), Value("ttest"), Memory(94)(0), Memory(94)(&H40)))
         End Select
     End Sub
 
@@ -145,10 +145,6 @@ Module Board
     Private Sub I2CWrite(address As Byte, register As Byte, data As Byte)
         Memory(address)(register) = data
     End Sub
-
-    Private Function Poti() As Byte
-        Return Memory(94)(0)
-    End Function
 
     ' ---- SD card ----
     Private Function CardFiles() As String()
