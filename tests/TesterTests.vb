@@ -31,7 +31,7 @@ Public Class TesterTests
                 Dim matrix = PICMax.My.MyProject.Forms.F_TTestMatrix.List_Matrix
                 Exec(1, True, "R,2,5,1000", "matrix")
                 Assert.True(PICMax.My.MyProject.Forms.F_TTestMatrix.Visible)
-                Assert.False(G_Visible())
+                Assert.False(Graph.Visible)
                 Assert.Equal("R", matrix.Rows(4).Cells(1).Value)
                 Assert.Equal("R", matrix.Rows(1).Cells(4).Value)
                 Assert.InRange(CInt(matrix.Rows(4).Cells(1).ToolTipText.Substring(2)), 950, 1050)
@@ -47,10 +47,6 @@ Public Class TesterTests
                 Assert.Equal("", matrix.Rows(4).Cells(1).Value)
             End Sub)
     End Sub
-
-    Private Shared Function G_Visible() As Boolean
-        Return Graph.Visible
-    End Function
 
     <Fact>
     Public Sub BipolarCollectorNpnAndPnp()
