@@ -26,7 +26,7 @@ Public Class DataTests
     Public Sub SdInitFilesClustersAndCsd()
         Dim card As String = Path.Combine(Folder, "card")
         Directory.CreateDirectory(card)
-        File.WriteAllBytes(Path.Combine(card, "A.TXT"), Bytes(1500, 1))
+        File.WriteAllBytes(Path.Combine(card, "A.TXT"), Bytes(30000, 1))
         File.WriteAllBytes(Path.Combine(card, "B.LOG"), Bytes(3, 2))
         Run(Sub()
                 Connect()
@@ -40,9 +40,12 @@ Public Class DataTests
 
                 F.T_File.Text = PcName("sd")
                 F.C_SDKarte.SelectedIndex = 1
-                F.B_SDExec.PerformClick()
-                Assert.Equal(File.ReadAllBytes(Path.Combine(card, "A.TXT")), File.ReadAllBytes(PcFile("sd_1")))
-                Assert.Equal(File.ReadAllBytes(Path.Combine(card, "B.LOG")), File.ReadAllBytes(PcFile("sd_2")))
+                ' A lost chunk depends on timing, so the card is read more than once.
+                For i As Integer = 1 To 5
+                    F.B_SDExec.PerformClick()
+                    Assert.Equal(File.ReadAllBytes(Path.Combine(card, "A.TXT")), File.ReadAllBytes(PcFile("sd_1")))
+                    Assert.Equal(File.ReadAllBytes(Path.Combine(card, "B.LOG")), File.ReadAllBytes(PcFile("sd_2")))
+                Next
                 Assert.False(File.Exists(PcFile("sd_3")))
 
                 File.WriteAllBytes(PcFile("cluster"), Bytes(600, 3))

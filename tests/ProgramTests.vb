@@ -12,6 +12,8 @@ Public Class ProgramTests
                 Assert.False(form.B_FStart.Enabled)
                 Assert.Equal("Initialisiert die SD-Karte.", form.L_SDKarte.Text.Split(CChar(vbCr))(0))
                 Assert.Equal(5, form.C_Chr.Items.Count)
+                form.TabTool.SelectedTab = form.T_I2C
+                Assert.True(form.L_I2CC.Visible And form.N_I2CCt.Visible And form.L_I2CD.Visible And form.N_I2CDt.Visible)
                 form.Close()
             End Sub)
     End Sub
