@@ -40,10 +40,11 @@ Public Class TesterTests
                 Assert.Equal("+\-|1|2|3|4|5|6", lines(0))
                 Assert.StartsWith("5||R:R=", lines(5))
 
-                Exec(1, True, "D,3,1", "matrix")
-                Assert.Equal("D", matrix.Rows(2).Cells(0).Value)
-                Assert.StartsWith("Ud=0,", matrix.Rows(2).Cells(0).ToolTipText)
-                Assert.Equal("", matrix.Rows(0).Cells(2).Value)
+                Exec(1, True, "D,6,1", "matrix")
+                Assert.Equal(6, matrix.Rows.Count)
+                Assert.Equal("D", matrix.Rows(5).Cells(0).Value)
+                Assert.StartsWith("Ud=0,", matrix.Rows(5).Cells(0).ToolTipText)
+                Assert.Equal("", matrix.Rows(0).Cells(5).Value)
                 Assert.Equal("", matrix.Rows(4).Cells(1).Value)
             End Sub)
     End Sub
@@ -90,6 +91,8 @@ Public Class TesterTests
                     Dim r = Rows("fet")
                     Assert.Equal(131, r.Length)
                     Assert.InRange(Num(r(130)(0).Split(" "c)(1)), 1.9, 2.3)
+                    ' No more drain current than the 470 Ohm load and the 20 Ohm channel let through.
+                    Assert.All(r.Skip(1).Take(129), Sub(x) Assert.InRange(Num(x(4)), 0, 10.3))
                 Next
                 Assert.Equal({"n-Ch", "p-Ch", "G", "D", "S"}, {F.R_TTest_Pol1.Text, F.R_TTest_Pol2.Text, F.L_TTest_1.Text, F.L_TTest_2.Text, F.L_TTest_3.Text})
                 Dim minUgs As Double = Rows("fet").Skip(1).Take(129).Min(Function(x) Num(x(2)))

@@ -29,9 +29,10 @@ Module Tester
         Connect(potiByte And 15, 0, 0.001)
         Connect(potiByte >> 4, 5, 0.001)
 
-        Dim v(8) As Double
+        Dim v(8) As Double, limit As Double = 0.3
         Dim p() As String = part.Split(","c)
-        ' Newton's method on the six pin voltages, the Jacobian by small differences.
+        ' Newton's method on the six pin voltages, the Jacobian by small differences. The step
+        ' limit shrinks each round, so that a step can't swing back and forth across a bend for good.
         For iteration As Integer = 1 To 200
             Dim f(5), j(5, 6) As Double
             For n As Integer = 1 To 6
@@ -50,8 +51,9 @@ Module Tester
             Dim d() As Double = Solve(j)
             If d.Max(Function(x) Math.Abs(x)) < 0.0000001 Then Exit For
             For n As Integer = 1 To 6
-                v(n) += Math.Max(-0.3, Math.Min(0.3, d(n - 1)))
+                v(n) += Math.Max(-limit, Math.Min(limit, d(n - 1)))
             Next
+            limit *= 0.98
         Next
 
         Dim result As New List(Of Byte)
