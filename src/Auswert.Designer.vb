@@ -77,7 +77,7 @@ Partial Class Auswert
         Me.L_Auswert.Name = "L_Auswert"
         Me.L_Auswert.ReadOnly = True
         Me.L_Auswert.RowHeadersVisible = False
-        Me.L_Auswert.RowTemplate.Height = 15
+        Me.L_Auswert.RowTemplate.Height = 18
         Me.L_Auswert.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.L_Auswert.Size = New System.Drawing.Size(272, 279)
         Me.L_Auswert.TabIndex = 6

@@ -25,6 +25,7 @@ Partial Class F_TTestMatrix
         '
         'List_Matrix
         '
+        Me.List_Matrix.AllowUserToAddRows = False
         Me.List_Matrix.AllowUserToDeleteRows = False
         Me.List_Matrix.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.List_Matrix.ColumnCount = 6

@@ -677,6 +677,9 @@ Partial Friend Class Mainform
                 L_RCWert1.Text = "< 0,05"
                 L_RCWert2.ForeColor = Color.Red
                 L_RCWert2.Text = "< 0,05"
+                ' The limit is in Ohm, whatever prefix the computed value had.
+                L_RCEinh1.Text = "Ohm"
+                L_RCEinh2.Text = "Ohm"
                 finish = False 'kein Protokoll bei invalidem Messwert
             ElseIf RBerAuto = 0 And messwert < 10 Then 'kleinste Hardwarealternative, immer noch unsicher
                 L_RCWert1.ForeColor = Color.Red
@@ -740,7 +743,7 @@ Partial Friend Class Mainform
 
     ''' <summary>
     ''' Scales a value to the label's number and unit prefix, with a decimal comma. Measured values
-    ''' get three decimals, standard values the two digits of the E12 series.
+    ''' get four significant digits, standard values the two digits of the E12 series.
     ''' </summary>
     Private Function GetAZ(ByVal wert As Double, ByVal Messwert As Boolean) As AnzeigeWert
         Dim Praefix() As String = {"p", "n", "u", "m", "", "k", "M", "G"}
@@ -755,7 +758,8 @@ Partial Friend Class Mainform
         End If
         GetAZ.Einheit = Praefix(i)
         If Messwert Then
-            GetAZ.Wert = Zahl.ToString("0.000", Globalization.CultureInfo.GetCultureInfo("de-DE"))
+            ' Four significant digits, so that the value fits its label: 4,702 / 47,02 / 470,2.
+            GetAZ.Wert = Zahl.ToString(If(Math.Abs(Zahl) < 10, "0.000", If(Math.Abs(Zahl) < 100, "0.00", "0.0")), Globalization.CultureInfo.GetCultureInfo("de-DE"))
         Else
             GetAZ.Wert = Zahl.ToString("0.#", Globalization.CultureInfo.GetCultureInfo("de-DE"))
         End If

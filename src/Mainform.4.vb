@@ -425,9 +425,8 @@ Partial Friend Class Mainform
             N_TTest_2.Visible = False
             N_TTest_3.Visible = False
             F_TTestMatrix.List_Matrix.Rows.Clear()
-            ' Only five rows are added here, but the loop below addresses rows 0 to 5. The grid
-            ' must therefore already provide a sixth row.
-            For index = 1 To 5
+            ' One row for each of pins 1 to 6, which the loop below addresses as rows 0 to 5.
+            For index = 1 To 6
                 row = New Object() {"", "", "", "", "", ""}
                 F_TTestMatrix.List_Matrix.Rows.Add(row)
             Next

@@ -1030,7 +1030,7 @@ Partial Class Mainform
         Me.List_Chr.Name = "List_Chr"
         Me.List_Chr.ReadOnly = True
         Me.List_Chr.RowHeadersVisible = False
-        Me.List_Chr.RowTemplate.Height = 15
+        Me.List_Chr.RowTemplate.Height = 18
         Me.List_Chr.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.List_Chr.Size = New System.Drawing.Size(231, 103)
         Me.List_Chr.TabIndex = 52

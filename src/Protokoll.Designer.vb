@@ -54,7 +54,7 @@ Partial Class Protokoll
         Me.Prot_Liste.Name = "Prot_Liste"
         Me.Prot_Liste.ReadOnly = True
         Me.Prot_Liste.RowHeadersVisible = False
-        Me.Prot_Liste.RowTemplate.Height = 15
+        Me.Prot_Liste.RowTemplate.Height = 18
         Me.Prot_Liste.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.Prot_Liste.Size = New System.Drawing.Size(236, 201)
         Me.Prot_Liste.TabIndex = 0

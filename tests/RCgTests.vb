@@ -22,7 +22,8 @@ Public Class RCgTests
                 Assert.Equal("759", F.L_RCWert2.Text)
                 F.RC_RAuto.Checked = True
                 SetPart("R=0")
-                Assert.True(Poll(F.B_RCStart, Shows("< 0,05", "mOhm")))
+                Assert.True(Poll(F.B_RCStart, Shows("< 0,05", "Ohm")))
+                Assert.Equal("Ohm", F.L_RCEinh2.Text)
                 Assert.Equal(Color.Red, F.L_RCWert1.ForeColor)
             End Sub)
     End Sub

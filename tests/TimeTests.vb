@@ -11,13 +11,15 @@ Public Class TimeTests
     End Function
 
     <Fact>
-    Public Sub FrequencyStartAndStop()
+    Public Sub FrequencyFourDigitsStartAndStop()
         Run(Sub()
                 Connect()
                 Tab(F.T_Freq)
-                SetPart("f=440")
                 F.B_FStart.PerformClick()
-                Assert.True(Pump(Function() F.L_FWert.Text = "440,000" And F.L_FEinh.Text = "Hz"))
+                For Each shown In {"4702|4,702kHz", "47.02|47,02Hz", "440|440,0Hz"}
+                    SetPart("f=" & shown.Split("|"c)(0))
+                    Assert.True(Pump(Function() F.L_FWert.Text & F.L_FEinh.Text = shown.Split("|"c)(1)))
+                Next
                 F.B_FStart.PerformClick()
                 Assert.False(F.Timer1.Enabled)
                 Requests()
@@ -131,14 +133,14 @@ Public Class TimeTests
                     F.B_PulsExec.PerformClick()
                     shown.Add(F.L_PulsWert.Text & F.L_PulsEinh.Text)
                 Next
-                Assert.Equal({"1,000ms", "998,400us", "1,000ms", "998,400us"}, shown.ToArray())
+                Assert.Equal({"1,000ms", "998,4us", "1,000ms", "998,4us"}, shown.ToArray())
                 SetPart("pulse=0.05")
                 F.C_Puls.SelectedIndex = 0
                 F.B_PulsExec.PerformClick()
                 Assert.Equal("+++,+", F.L_PulsWert.Text)
                 F.C_Puls.SelectedIndex = 1
                 F.B_PulsExec.PerformClick()
-                Assert.Equal("50,000ms", F.L_PulsWert.Text & F.L_PulsEinh.Text)
+                Assert.Equal("50,00ms", F.L_PulsWert.Text & F.L_PulsEinh.Text)
                 SetPart("")
                 Later(0.5, Sub() F.B_PulsExec.PerformClick())
                 F.B_PulsExec.PerformClick()
@@ -160,12 +162,16 @@ Public Class TimeTests
                 F.B_ChrStart.PerformClick()
                 Later(2.5, Sub() F.B_ChrStart.PerformClick())
                 Assert.True(Pump(Function() F.L_ChrVWert.Text = "---,-"))
+                Requests()
+                Wait(0.7)
+                Assert.Empty(Requests())
+                Assert.Equal("Idle", F.L_Status.Text)
                 Dim rows = F.List_Chr.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
                 F.B_ChrClr.PerformClick()
                 Assert.Equal(0, F.List_Chr.Rows.Count)
                 Tab(F.T_SDKarte)
                 Assert.Equal("Start", F.B_ChrStart.Text)
-                Assert.Equal({"Umarex Cobra|100,000|2,800", "Umarex Cobra|125,000|4,375"}, rows)
+                Assert.Equal({"Umarex Cobra|100,0|2,800", "Umarex Cobra|125,0|4,375"}, rows)
             End Sub)
     End Sub
 End Class
