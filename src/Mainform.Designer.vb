@@ -599,7 +599,6 @@ Partial Class Mainform
         Me.N_LCadd.Name = "N_LCadd"
         Me.N_LCadd.Size = New System.Drawing.Size(45, 20)
         Me.N_LCadd.TabIndex = 31
-        Me.N_LCadd.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'GroupBox1
         '
@@ -1105,7 +1104,6 @@ Partial Class Mainform
         Me.N_ChrM.Name = "N_ChrM"
         Me.N_ChrM.Size = New System.Drawing.Size(50, 20)
         Me.N_ChrM.TabIndex = 48
-        Me.N_ChrM.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.N_ChrM.Value = New Decimal(New Integer() {480, 0, 0, 0})
         '
         'L_ChrEEinh
@@ -1147,7 +1145,6 @@ Partial Class Mainform
         Me.N_ChrS.Name = "N_ChrS"
         Me.N_ChrS.Size = New System.Drawing.Size(50, 20)
         Me.N_ChrS.TabIndex = 44
-        Me.N_ChrS.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.N_ChrS.Value = New Decimal(New Integer() {240, 0, 0, 0})
         '
         'L_ChrVEinh
