@@ -316,7 +316,7 @@ Partial Friend Class Mainform
             MsgBox("Ich sollte hier gar nicht sein...", , "Kalibrierung / Zero-Set")
         End If
         MsgBox("Kalibrierung durchgeführt.", , "Kalibrierung / Zero-Set")
-        Timer1.Enabled = True
+        Timer1.Enabled = (B_LCStart.Text = "Stop")
     End Sub
 
     Private Sub Ck_LCProt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ck_LCProt.CheckedChanged
@@ -367,21 +367,22 @@ Partial Friend Class Mainform
 
     ''' <summary>
     ''' Invalid readings are neither stored nor averaged, but are returned unchanged. With
-    ''' Ck_LCPraez checked, the mean of all PraezVals slots is returned.
+    ''' Ck_LCPraez checked, the mean of all slots of the reading's PraezVals row is returned.
     ''' </summary>
     Private Function GetZeit(ByVal messwert As MessWert) As Double
         Dim i As Integer
         Dim mid As Double
+        Dim k As Integer = If(C_LC.Text = "Kapazitätsdiode" And VInjOn, 1, 0)
         If messwert.OK = True Then
-            PraezPnt += 1
-            If PraezPnt = PraezVals.Length Then PraezPnt = 0
-            PraezVals(PraezPnt) = messwert.Zeit
+            PraezPnt(k) += 1
+            If PraezPnt(k) = PraezVals.GetLength(1) Then PraezPnt(k) = 0
+            PraezVals(k, PraezPnt(k)) = messwert.Zeit
             If Ck_LCPraez.Checked = True Then
                 mid = 0
-                For i = 0 To PraezVals.Length - 1
-                    mid += PraezVals(i)
+                For i = 0 To PraezVals.GetLength(1) - 1
+                    mid += PraezVals(k, i)
                 Next
-                Return mid / PraezVals.Length
+                Return mid / PraezVals.GetLength(1)
             Else
                 Return messwert.Zeit
             End If
@@ -616,10 +617,11 @@ Partial Friend Class Mainform
 
 
         ' Waits for the two-byte reply set by RThreshold, pumping messages. There is no timeout:
-        ' the loop runs until received is True.
-        Do Until received = True
+        ' the loop runs until received is True, or until the connection is dropped.
+        Do Until received = True Or connected = False
             Application.DoEvents()
         Loop
+        If Not received Then Exit Sub
         received = False
         ' Big-endian 16-bit value. Bytes 1 and 44 give 1·256 + 44 = 300.
         messwert = CInt(Asc(Mid(Inputstr, 1, 1))) * 256 + CInt(Asc(Mid(Inputstr, 2, 1)))

@@ -17,10 +17,11 @@ Partial Friend Class Mainform
 
         ' This blocks while still pumping messages until received turns true. The flag is cleared
         ' straight after, so the next request waits for its own reply. If no reply ever comes,
-        ' this loop never ends.
-        Do Until received
+        ' this loop ends only when the connection is dropped.
+        Do Until received Or Not connected
             Application.DoEvents()
         Loop
+        If Not received Then Exit Sub
         received = False
 
         ' The reply is low byte first. For example, 1000 counts gives 1000 × 0.0036201071 − 0.1193
@@ -77,9 +78,10 @@ Partial Friend Class Mainform
         myByte = Chr(&HF1)  ' Msg 241 Strom/Spannung Diodentester
         MSComm1.Output = myByte
 
-        Do Until received
+        Do Until received Or Not connected
             Application.DoEvents()
         Loop
+        If Not received Then Exit Sub
         received = False
 
         ' Unlike the capacitance reply, both words here are high byte first: bytes 1–2 are the
@@ -393,6 +395,8 @@ Partial Friend Class Mainform
                 FHD_W.Close()
                 MsgBox("Erledigt", MsgBoxStyle.Information + MsgBoxStyle.OkCancel, "Erfolg")
             Catch
+                If FHD_R IsNot Nothing Then FHD_R.Close()
+                If FHD_W IsNot Nothing Then FHD_W.Close()
                 MsgBox("Datei nicht gefunden", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical, "Dateifehler")
                 Exit Sub
             End Try

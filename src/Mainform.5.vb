@@ -537,7 +537,7 @@ Partial Class Mainform
             MSComm1.Output = s
 
             'receive measurent values
-            While Not received
+            While Not received And connected
                 Application.DoEvents()
             End While
             received = False
@@ -732,9 +732,10 @@ Partial Class Mainform
             MSComm1.Output = s
 
             'receive messages
-            While Not received
+            While Not received And connected
                 Application.DoEvents()
             End While
+            If Not received Then Exit Sub
             received = False
 
             'process Input (max 10 bit) and scale

@@ -51,10 +51,11 @@ Partial Class Mainform
     Dim ProtPnt As Byte
     Public ProtSaved As Boolean 'die checkbox ist aktiv / Protokoll wird gespeichert
     ''' <summary>
-    ''' There are eight slots, indices 0 to 7. PraezPnt must be kept within that range the same way.
+    ''' There are eight slots, indices 0 to 7, in each of two rows: row 1 holds the capacitance
+    ''' diode's 12 V readings, row 0 all others. PraezPnt must be kept within that range the same way.
     ''' </summary>
-    Dim PraezVals(0 To 7) As Double
-    Dim PraezPnt As Byte
+    Dim PraezVals(0 To 1, 0 To 7) As Double
+    Dim PraezPnt(0 To 1) As Byte
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()

@@ -123,6 +123,14 @@ Public Module Harness
         t.Start()
     End Sub
 
+    '''<summary>Runs the action while the board answers nothing, and clicks Disconnect after a second.</summary>
+    Friend Sub Silent(action As Action)
+        SetPart("device=none")
+        Later(1, Sub() F.B_Connect.PerformClick())
+        action()
+        SetPart("")
+    End Sub
+
     '''<summary>Starts the polling with the button, waits for the condition, stops it again.</summary>
     Friend Function Poll(start As Button, condition As Func(Of Boolean)) As Boolean
         start.PerformClick()

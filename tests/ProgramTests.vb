@@ -24,24 +24,28 @@ Public Class ProgramTests
                 F.B_Connect.PerformClick()
                 Assert.Equal("Connect", F.B_Connect.Text)
                 Assert.False(F.B_I2CExec.Enabled)
+                Assert.False(F.B_TTestExec.Enabled)
                 Assert.True(F.ComboCOMPorts.Enabled)
                 Connect()
                 Assert.True(F.B_I2CExec.Enabled)
+                Assert.True(F.B_TTestExec.Enabled)
                 Assert.True(F.B_Neig.Enabled)
                 Assert.False(F.ComboCOMPorts.Enabled)
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub AnotherDeviceOnThePortFailsTheConnection()
+    Public Sub AnotherDeviceOrNoBoardOnThePortFailsTheConnection()
         Run(Sub()
                 F.B_Connect.PerformClick()
-                SetPart("device=echo")
-                Dim texts = Answering(Sub() F.B_Connect.PerformClick())
-                SetPart("")
-                Assert.Equal({"Connection failed"}, texts.ToArray())
-                Assert.Equal("Connect", F.B_Connect.Text)
-                Assert.False(F.B_SDExec.Enabled)
+                For Each part In {"device=echo", "device=none"}
+                    SetPart(part)
+                    Dim texts = Answering(Sub() F.B_Connect.PerformClick())
+                    SetPart("")
+                    Assert.Equal({"Connection failed"}, texts.ToArray())
+                    Assert.Equal("Connect", F.B_Connect.Text)
+                    Assert.False(F.B_SDExec.Enabled)
+                Next
                 Connect()
             End Sub)
     End Sub

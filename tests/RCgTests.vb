@@ -25,6 +25,8 @@ Public Class RCgTests
                 Assert.True(Poll(F.B_RCStart, Shows("< 0,05", "Ohm")))
                 Assert.Equal("Ohm", F.L_RCEinh2.Text)
                 Assert.Equal(Color.Red, F.L_RCWert1.ForeColor)
+                Silent(Sub() Assert.True(Poll(F.B_RCStart, Function() F.B_Connect.Text = "Connect")))
+                Connect()
             End Sub)
     End Sub
 
@@ -70,6 +72,8 @@ Public Class RCgTests
                 Assert.True(F.L_DTAlert.Visible)
                 Assert.True(Poll(F.B_DTStart, Function() F.L_DTvr.Text = "24,01"))
                 Assert.Equal("0,63", F.L_DTvf.Text)
+                Silent(Sub() Assert.True(Poll(F.B_DTStart, Function() F.B_Connect.Text = "Connect")))
+                Connect()
                 F.R_DTest_15.Checked = True
             End Sub)
     End Sub

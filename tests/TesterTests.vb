@@ -46,6 +46,12 @@ Public Class TesterTests
                 Assert.StartsWith("Ud=0,", matrix.Rows(5).Cells(0).ToolTipText)
                 Assert.Equal("", matrix.Rows(0).Cells(5).Value)
                 Assert.Equal("", matrix.Rows(4).Cells(1).Value)
+
+                ' A board that stops answering: Disconnect ends the wait, and the run ends at the
+                ' closed port.
+                Silent(Sub() Record.Exception(Sub() F.B_TTestExec.PerformClick()))
+                Assert.Equal("Connect", F.B_Connect.Text)
+                Connect()
             End Sub)
     End Sub
 

@@ -113,6 +113,12 @@ Public Class TimeTests
                                                   Return Near(F.L_LCWert1.Text, 20)
                                               End Function))
                 Assert.InRange(Double.Parse(firstChange, Globalization.CultureInfo.GetCultureInfo("de-DE")), 10.5, 13)
+                F.C_LC.SelectedIndex = 2
+                SetPart("lc=D;capdiode=1.5e-10,3.3e-11")
+                F.B_LCStart.PerformClick()
+                Assert.True(Pump(Function() Near(F.L_LCWert1.Text, 150) And Near(F.L_LCWert2.Text, 33), 20))
+                F.B_LCStart.PerformClick()
+                F.C_LC.SelectedIndex = 0
                 F.Ck_LCPraez.Checked = False
                 F.N_LCadd.Value = 10
                 SetPart("lc=L;L=1e-5")

@@ -5,6 +5,7 @@
 '
 ' Part file (default part.txt beside COM0), one "key=value" a line:
 '   device=echo        another device: every byte comes back unchanged
+'   device=none        no device: nothing answers
 '   R=4700             resistor, ohms (R/Cg-Messung)
 '   C=1e-6             capacitor, farads (R/Cg-Messung and the LC extension)
 '   L=1e-5             inductor, henries (LC extension); 0 is a short
@@ -53,7 +54,7 @@ Module Board
             ReadPart()
             If Value("device") = "echo" Then
                 Send(request)
-            Else
+            ElseIf Value("device") <> "none" Then
                 Answer(request)
             End If
         Loop
