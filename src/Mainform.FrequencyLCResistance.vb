@@ -14,7 +14,7 @@ Partial Friend Class Mainform
         Dim i As Integer
         Dim mittel As Double
         Dim AZ1, AZ2 As AnzeigeWert
-        Dim Max, Min As Boolean
+        Dim Stabil As Boolean
         Dim ok As Boolean
 
         ' Advance before writing, wrapping to 0 at the end, so ProtPnt always points at the newest
@@ -42,14 +42,14 @@ Partial Friend Class Mainform
 
         ' Stable means every buffered value lies within ±10 % of the mean. For example, with a
         ' mean of 100 every value must be between 90 and 110.
-        Max = True
+        Stabil = True
         For i = 0 To ProtVals.Length - 1
-            If ProtVals(i) < mittel * 0.9 Or ProtVals(i) > mittel * 1.1 Then Max = False
+            If ProtVals(i) < mittel * 0.9 Or ProtVals(i) > mittel * 1.1 Then Stabil = False
         Next
 
         ' One row is logged per measurement. ProtSaved blocks further rows until a reading is
         ' implausible again, as when the component is removed.
-        If ProtSaved = False And Max = True And ok = True Then 'Ist neuer Messvorgang, Werte sind stabil
+        If ProtSaved = False And Stabil = True And ok = True Then 'Ist neuer Messvorgang, Werte sind stabil
             If typ = "D" Then
                 AZ1.Wert = mittel.ToString("F2")
                 AZ1.Einheit = ""
@@ -371,18 +371,18 @@ Partial Friend Class Mainform
     ''' </summary>
     Private Function GetZeit(ByVal messwert As MessWert) As Double
         Dim i As Integer
-        Dim mid As Double
+        Dim mittel As Double
         Dim k As Integer = If(C_LC.Text = "Kapazitätsdiode" And VInjOn, 1, 0)
         If messwert.OK = True Then
             PraezPnt(k) += 1
             If PraezPnt(k) = PraezVals.GetLength(1) Then PraezPnt(k) = 0
             PraezVals(k, PraezPnt(k)) = messwert.Zeit
             If Ck_LCPraez.Checked = True Then
-                mid = 0
+                mittel = 0
                 For i = 0 To PraezVals.GetLength(1) - 1
-                    mid += PraezVals(k, i)
+                    mittel += PraezVals(k, i)
                 Next
-                Return mid / PraezVals.GetLength(1)
+                Return mittel / PraezVals.GetLength(1)
             Else
                 Return messwert.Zeit
             End If
@@ -519,7 +519,7 @@ Partial Friend Class Mainform
         End If
     End Sub
 
-    Private Sub C_RCg_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_RC.SelectedIndexChanged
+    Private Sub C_RC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_RC.SelectedIndexChanged
         If C_RC.Text = "Widerstand" Then
             L_RCEinh1.Text = "Ohm"
             L_RCWert1.Text = "0,0"

@@ -38,17 +38,17 @@ Partial Class Mainform
             TTestGetBipolarE(NPN, CByte(N_TTest_1.Value), CByte(N_TTest_2.Value), CByte(N_TTest_3.Value))
 
         ElseIf C_TTest.Text = "MOSFET" Then
-            Dim NPN As Boolean
+            Dim NCh As Boolean
             If R_TTest_Pol1.Checked = True Then
-                NPN = True
+                NCh = True
                 F_TTestGraph.P_Graph1.Image = My.Resources.nFET_Id
                 F_TTestGraph.P_Graph2.Image = My.Resources.nFET_rDS
             Else
-                NPN = False
+                NCh = False
                 F_TTestGraph.P_Graph1.Image = My.Resources.pFET_Id
                 F_TTestGraph.P_Graph2.Image = My.Resources.pFET_rDS
             End If
-            TTestGetMOSFET(NPN, CByte(N_TTest_1.Value), CByte(N_TTest_2.Value), CByte(N_TTest_3.Value))
+            TTestGetMOSFET(NCh, CByte(N_TTest_1.Value), CByte(N_TTest_2.Value), CByte(N_TTest_3.Value))
         Else
 
         End If
@@ -58,7 +58,7 @@ Partial Class Mainform
     Private Sub TTestGetMatrix()
         Dim Ai As Byte
         Dim As1 As Byte
-        Dim Rs1, Rs2 As Single
+        Dim I1, I2 As Single
         Dim V1, V2, Vd, Ri, Rp As Single
         Dim RiU As String
         Dim ResultStr(7, 7) As String
@@ -126,24 +126,23 @@ Partial Class Mainform
             For Ai = 1 To 6
                 If ResultArrayU(As1, Ai) < V2Bin(0.95) Then
                     V1 = Bin2V(ResultArrayR(As1, Ai)) ' V-Load
-                    ' Rs1 holds a current in amps through the load from 5 V, not a resistance.
-                    Rs1 = (5 - V1) / RL               ' R-Load
+                    I1 = (5 - V1) / RL
                     V2 = Bin2V(ResultArrayRh(As1, Ai))
-                    Rs2 = (5 - V2) / RS
+                    I2 = (5 - V2) / RS
                     ' Two load lines solve the source as V = Vd + Ri*I. Example: V1 = 0.70 V at RL
                     ' 51809 Ω gives I1 = 83 µA, and V2 = 0.75 V at RS 2200 Ω gives I2 = 1.93 mA.
                     ' That makes Ri = 0.05 / 0.00185 ≈ 27 Ω and Vd ≈ 0.70 V. Equal currents make
                     ' the divisor zero, and Single division then yields Infinity or NaN rather
                     ' than an exception.
-                    Ri = (V2 - V1) / (Rs2 - Rs1)        'Generator resistance
-                    Vd = V1 - Ri * Rs1                  'Generator Voltage
+                    Ri = (V2 - V1) / (I2 - I1)        'Generator resistance
+                    Vd = V1 - Ri * I1                  'Generator Voltage
 
                     If ResultArrayU(Ai, As1) < V2Bin(0.95) Then
                         V1 = Bin2V(ResultArrayR(Ai, As1)) ' V-Load
-                        Rs1 = (5 - V1) / RL               ' R-Load
+                        I1 = (5 - V1) / RL
                         V2 = Bin2V(ResultArrayRh(Ai, As1))
-                        Rs2 = (5 - V2) / RS
-                        Rp = (V2 - V1) / (Rs2 - Rs1)       'Generator resistance
+                        I2 = (5 - V2) / RS
+                        Rp = (V2 - V1) / (I2 - I1)       'Generator resistance
                         'Display resistances
                         If (Ri < Rp * 1.05 And Ri > Rp * 0.95) Or Vd < 0.05 Then
                             ResultStr(As1, Ai) = "R:R=" & Ri.ToString("F0")
@@ -214,7 +213,7 @@ Partial Class Mainform
     'Measures bipolar transistors in collector-mode
     Private Sub TTestGetBipolarK(ByVal NPN As Boolean, ByVal B As Byte, ByVal C As Byte, ByVal E As Byte)
         Dim set1 As Byte
-        Dim Rl, Ul, Ic, Ibu, Ib, hFE As Single
+        Dim Rl, Ul, Ib, Ic, hFE, rBE As Single
         Dim Bu, Bi As Byte
         Dim Stromdirekt, StromUmgekehrt As Boolean
         Dim r0, r1, r2, Messart As Byte
@@ -278,29 +277,29 @@ Partial Class Mainform
                 ' Rhset2R falls from 52200 Ω at position 0 to 2200 Ω at 128. The PNP branch uses
                 ' Rlset2R, which rises over the same range.
                 Rl = Rhset2R(set1)
-                Ic = (5 - Pio1) / Rl
-                Ibu = Pio2 / 470 - Ic
+                Ib = (5 - Pio1) / Rl
+                Ic = Pio2 / 470 - Ib
             Else
                 Rl = Rlset2R(set1)
-                Ic = Pio1 / Rl
-                Ibu = (5 - Pio2) / 470 - Ic
+                Ib = Pio1 / Rl
+                Ic = (5 - Pio2) / 470 - Ib
             End If
-            If Ic = 0 Then
+            If Ib = 0 Then
+                rBE = 0
                 hFE = 0
-                Ib = 0
             Else
-                ' Ul / Ic is a resistance in ohms, written in the sixth column.
-                hFE = Ul / Ic
-                ' Ibu / Ic is a ratio of two currents, written in the last column.
-                Ib = Ibu / Ic
+                ' Ul / Ib is rBE in ohms, written in the sixth column.
+                rBE = Ul / Ib
+                ' Ic / Ib is the current gain, written in the last column.
+                hFE = Ic / Ib
             End If
 
             'Save measuring-data in Arrays
             pkt(set1).X = Pio1
             pkt(set1).Y = Pio2
-            pkt2(set1).X = Ibu
-            pkt2(set1).Y = Ib
-            report.WriteLine(set1.ToString & "|" & Rl.ToString("F0") & "|" & Pio1.ToString("F2") & "|" & Pio2.ToString("F2") & "|" & Ul.ToString("F2") & "|" & hFE.ToString("F0") & "|" & (Ic * 1000).ToString("F3") & "|" & (Ibu * 1000).ToString("F2") & "|" & Ib.ToString("F0"))
+            pkt2(set1).X = Ic
+            pkt2(set1).Y = hFE
+            report.WriteLine(set1.ToString & "|" & Rl.ToString("F0") & "|" & Pio1.ToString("F2") & "|" & Pio2.ToString("F2") & "|" & Ul.ToString("F2") & "|" & rBE.ToString("F0") & "|" & (Ib * 1000).ToString("F3") & "|" & (Ic * 1000).ToString("F2") & "|" & hFE.ToString("F0"))
         Next set1
         report.Close()
         quelle.Close()
@@ -313,7 +312,7 @@ Partial Class Mainform
     'Measures bipolar transistors in emitter-mode
     Private Sub TTestGetBipolarE(ByVal NPN As Boolean, ByVal B As Byte, ByVal C As Byte, ByVal E As Byte)
         Dim set1 As Byte
-        Dim Rb, Radd, Ic, Ueb, Ib, hFE As Single
+        Dim Rb, Radd, Ib, Ueb, Ic, hFE As Single
         Dim Bu, Bi As Byte
         Dim r0, r1, r2, Messart As Byte
         Dim Pio1, Pio2 As Single
@@ -366,30 +365,30 @@ Partial Class Mainform
             Pio2 = Bin2V(messwerte(Bi))
             If NPN Then
                 Ueb = Pio1
-                Ic = (5 * Radd) - Ueb * Rb - Ueb * Radd
-                Ib = (5 - Pio2) / 470
+                Ib = (5 * Radd) - Ueb * Rb - Ueb * Radd
+                Ic = (5 - Pio2) / 470
             Else
                 Ueb = 5 - Pio1
-                Ic = (5 * Rb) - Ueb * Rb - Ueb * Radd
-                Ib = Pio2 / 470
+                Ib = (5 * Rb) - Ueb * Rb - Ueb * Radd
+                Ic = Pio2 / 470
             End If
             ' For NPN this equals (Vth - Ueb) / (2200 + Rb*Radd/50000) with Vth = 5*Radd/50000.
             ' Example: position 64 and Ueb 0.70 V give 90000 / 735e6 ≈ 122 µA. The denominator
             ' never reaches zero, since Rb + Radd is fixed.
-            Ic = Ic / (2200 * Radd + 2200 * Rb + Radd * Rb)
-            If Ic = 0 Then
+            Ib = Ib / (2200 * Radd + 2200 * Rb + Radd * Rb)
+            If Ib = 0 Then
                 hFE = 0
             Else
-                hFE = Ib / Ic
+                hFE = Ic / Ib
             End If
 
             'Save measuring-data in Arrays
             pkt(set1).X = Ueb
-            pkt(set1).Y = Ic
+            pkt(set1).Y = Ib
             ' Wiper fraction 0 to 1. / is floating-point division, so 64 gives 0.5.
             pkt2(set1).X = set1 / 128
             pkt2(set1).Y = Pio2
-            report.WriteLine(set1.ToString & "|" & Ueb.ToString("F2") & "|" & Pio2.ToString("F2") & "|" & (Ic * 1000).ToString("F3") & "|" & (Ib * 1000).ToString("F2") & "|" & hFE.ToString("F0"))
+            report.WriteLine(set1.ToString & "|" & Ueb.ToString("F2") & "|" & Pio2.ToString("F2") & "|" & (Ib * 1000).ToString("F3") & "|" & (Ic * 1000).ToString("F2") & "|" & hFE.ToString("F0"))
         Next set1
         report.Close()
         quelle.Close()
@@ -636,9 +635,9 @@ Partial Class Mainform
     End Function
 
     'Convert Rl-WiperPos (linear) to Resistance(Ohm) 
-    Private Function Rlset2R(ByVal Rhset As Byte) As Single
+    Private Function Rlset2R(ByVal Rlset As Byte) As Single
         Dim tmp As Single
-        tmp = 2200 + (Rhset * 50000 / 128)
+        tmp = 2200 + (Rlset * 50000 / 128)
         Return tmp
     End Function
     'Draws the measured points as a curve over the graph's picture, and keeps the scale for clicks

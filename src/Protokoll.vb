@@ -59,7 +59,7 @@ Public Class Protokoll
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_NeuMess.Click
+    Private Sub B_NeuMess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_NeuMess.Click
         'Startet eine neue Messung, indem der Bauteile-Array Mainform.ProtVals geloescht wird
         Dim i As Byte
         For i = 0 To Mainform.ProtVals.Length - 1
