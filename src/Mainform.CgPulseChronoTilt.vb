@@ -8,12 +8,10 @@ Partial Friend Class Mainform
         Dim Normwert As AnzeigeWert
         Dim Kapa As AnzeigeWert
         Dim Kapawert As Double
-        Dim myByte As String
         Dim myInt As Integer
 
         MSComm1.RThreshold = 2
-        myByte = Chr(&HF2)  ' Msg 242 Kapa
-        MSComm1.Output = myByte
+        MSComm1.Output = Chr(&HF2)  ' Msg 242 Kapa
 
         ' This blocks while still pumping messages until received turns true. The flag is cleared
         ' straight after, so the next request waits for its own reply. If no reply ever comes,
@@ -68,15 +66,13 @@ Partial Friend Class Mainform
         Dim Spannung As AnzeigeWert
         Dim Strom_num As Double
         Dim Spannung_num As Double
-        Dim myByte As String
         Dim myInt1, myInt2 As Integer
 
         ' RThreshold is the number of received bytes that raises the MSComm receive event. It must
         ' match the reply length of the request sent next: 4 here, 2 for capacitance.
         MSComm1.RThreshold = 4
 
-        myByte = Chr(&HF1)  ' Msg 241 Strom/Spannung Diodentester
-        MSComm1.Output = myByte
+        MSComm1.Output = Chr(&HF1)  ' Msg 241 Strom/Spannung Diodentester
 
         Do Until received Or Not connected
             Application.DoEvents()
@@ -91,14 +87,14 @@ Partial Friend Class Mainform
 
         ' 1024 counts equal 5 V. For example, 410 counts gives 2.002 V, which the correction below
         ' turns into 1.958 V.
-        Spannung_num = CDbl(myInt1 * 5) / 1024
+        Spannung_num = myInt1 * 5 / 1024
 
         Spannung_num = Spannung_num * 0.988 - 0.02
         ' The current comes from the difference of the two readings, converted to volts (5/1024
         ' per count), divided by 200 and scaled to mA. For example, a difference of 100 counts
         ' gives 2.441 mA before correction. If the second reading is the lower one, the result is
         ' negative.
-        Strom_num = CDbl((myInt2 - myInt1) * 5) / 204800 * 1000
+        Strom_num = (myInt2 - myInt1) * 5 / 204800 * 1000
         Strom_num = Strom_num * 1.002 + 0.222
 
         Spannung.Wert = Spannung_num.ToString("F2")
@@ -117,7 +113,6 @@ Partial Friend Class Mainform
 
     Private Sub B_PulsExec_Click(ByVal sender As Object, ByVal e As EventArgs) Handles B_PulsExec.Click
         Dim Messung As MessWert
-        Dim myByte As String
 
         If connected = True Then
             If B_PulsExec.Text = "Trigger" Then
@@ -146,8 +141,7 @@ Partial Friend Class Mainform
             Else
                 ' Clicking while the button reads "Abbruch" sends a zero byte instead of starting
                 ' a new measurement.
-                myByte = Chr(&H0)
-                MSComm1.Output = myByte
+                MSComm1.Output = Chr(&H0)
             End If
         End If
     End Sub
@@ -167,7 +161,6 @@ Partial Friend Class Mainform
     End Sub
 
     Private Sub B_ChrStart_Click(ByVal sender As Object, ByVal e As EventArgs) Handles B_ChrStart.Click
-        Dim myByte As String
         If B_ChrStart.Text = "Start" Then
             B_ChrStart.Text = "Stop"
             L_Status.Text = "Chrono Waiting"
@@ -178,8 +171,7 @@ Partial Friend Class Mainform
             ' B_Neig_Click also starts Timer1, so stopping it here stops the tilt updates as well.
             Timer1.Enabled = False
             ' The zero byte ends the pending chrono request on the device.
-            myByte = Chr(&H0)
-            MSComm1.Output = myByte
+            MSComm1.Output = Chr(&H0)
             L_Status.Text = "Idle"
         End If
     End Sub
@@ -219,12 +211,12 @@ Partial Friend Class Mainform
             If messung.Zeit > 0 Then
                 ' N_ChrS is the distance in mm and Zeit is in seconds. For example, 100 mm in
                 ' 0.001 s gives 100 m/s.
-                Speed = CDbl(N_ChrS.Value / 1000) / messung.Zeit
+                Speed = N_ChrS.Value / 1000 / messung.Zeit
                 messwert_V = GetAZ(Speed, True)
 
                 ' Dividing N_ChrM by 1e6 gives kg, so the mass is entered in mg. For example, 500
                 ' mg at 100 m/s gives 0.5 × 0.0005 × 10000 = 2.5 J.
-                Energy = 0.5 * CDbl(N_ChrM.Value) / 1000000 * Speed * Speed
+                Energy = 0.5 * N_ChrM.Value / 1000000 * Speed * Speed
                 messwert_E = GetAZ(Energy, True)
 
                 ' Only speeds strictly between 50 and 150 m/s are logged to the list. Other
@@ -267,9 +259,6 @@ Partial Friend Class Mainform
     End Sub
 
     Private Sub Neig_AnzeigeUpdate()
-        Dim Neigx As Integer
-        Dim Neigy As Integer
-        Dim Neigz As Integer
         Dim byte0 As Byte
         Dim byte1 As Byte
         Dim byte2 As Byte
@@ -291,16 +280,13 @@ Partial Friend Class Mainform
 
             ' Each axis is read low byte first from the register pairs &H28/29, &H2A/2B and
             ' &H2C/2D. This gives 0 to 65535 with no sign applied.
-            Neigx = byte1 * 256 + byte0
             ' TrackBar.Value throws if the value lies outside Minimum..Maximum, so each bar's
             ' range must cover what is assigned here.
-            TB_NeigX.Value = Neigx
+            TB_NeigX.Value = byte1 * 256 + byte0
 
-            Neigy = byte3 * 256 + byte2
-            TB_NeigY.Value = Neigy
+            TB_NeigY.Value = byte3 * 256 + byte2
 
-            Neigz = byte5 * 256 + byte4
-            TB_NeigZ.Value = Neigz
+            TB_NeigZ.Value = byte5 * 256 + byte4
 
         End If
     End Sub

@@ -93,9 +93,7 @@ Partial Friend Class Mainform
     ''' </summary>
     Private Sub F_AnzeigeUpdate()
         If connected = True Then
-            Dim wert As MessWert
-            wert = GetTMessung(251)
-            calcF(wert)
+            calcF(GetTMessung(251))
         End If
     End Sub
 
@@ -203,7 +201,7 @@ Partial Friend Class Mainform
     End Sub
 
     Private Sub B_LCKal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_LCKal.Click
-        Dim Zeit0, Zeita, Debug As Double
+        Dim Zeit0, Zeita As Double
         Dim wert As MessWert
         Dim PI As Double = 3.141592653589793
 
@@ -394,7 +392,6 @@ Partial Friend Class Mainform
     Private Sub calcL(ByVal messwert As MessWert)
         Dim wert As Double
         Dim AZ1, AZ2 As AnzeigeWert
-        Dim debug As Double
         Dim PI As Double = 3.141592653589793
         Dim Zeit As Double = GetZeit(messwert)
 
@@ -410,7 +407,7 @@ Partial Friend Class Mainform
             ' branch: 1/L = 1/(Lraw − Ls0l) − 1/Lp0l.
             wert = 1 / (1 / (((Zeit / (2 * PI)) ^ 2 / C0l) - Ls0l) - 1 / Lp0l)
             ' Each N_LCadd step adds 10 nH.
-            wert += CDbl(N_LCadd.Value) * 0.00000001
+            wert += N_LCadd.Value * 0.00000001
             AZ1 = GetAZ(wert, True)
             AZ2 = GetAZ(GetStdWert(wert), False)
         End If
@@ -426,7 +423,6 @@ Partial Friend Class Mainform
     Private Sub calcC(ByVal messwert As MessWert)
         Dim wert As Double
         Dim AZ1, AZ2 As AnzeigeWert
-        Dim debug As Double
         Dim PI As Double = 3.141592653589793
         Dim Zeit As Double = GetZeit(messwert)
         ' Zeit above 41.1 µs is treated as out of range.
@@ -439,7 +435,7 @@ Partial Friend Class Mainform
         Else
             wert = ((Zeit / (2 * PI)) ^ 2 / L0c) - C0c
             ' Each N_LCadd step adds 1 pF.
-            wert += CDbl(N_LCadd.Value) * 0.000000000001
+            wert += N_LCadd.Value * 0.000000000001
             AZ1 = GetAZ(wert, True)
             AZ2 = GetAZ(GetStdWert(wert), False)
         End If
@@ -454,7 +450,6 @@ Partial Friend Class Mainform
     Private Sub calcD(ByVal messwert As MessWert)
         Dim wert As Double
         Dim AZ As AnzeigeWert
-        Dim Debug As Double
         Dim PI As Double = 3.141592653589793
         Dim Zeit As Double = GetZeit(messwert)
 
@@ -468,7 +463,7 @@ Partial Friend Class Mainform
             Else
                 wert = ((Zeit / (2 * PI)) ^ 2 / L0do) - C0do
             End If
-            wert += CDbl(N_LCadd.Value) * 0.000000000001
+            wert += N_LCadd.Value * 0.000000000001
             AZ = GetAZ(wert, True)
         End If
         ' VInjOn is still the voltage of this reading here, because LC_AnzeigeUpdate flips it only
@@ -592,7 +587,6 @@ Partial Friend Class Mainform
     Private Sub RMessAnz()
         Dim messwert As Integer
         Dim AZ1, AZ2 As AnzeigeWert
-        Dim Sendestr As String
         Dim finish As Boolean
         Dim RBer As Byte
         Dim Widerstand As Double
@@ -612,8 +606,7 @@ Partial Friend Class Mainform
         'Zugriff auf Port
         MSComm1.RThreshold = 2
         ' Command byte: &HF0 for range 0 down to &HED for range 3.
-        Sendestr = Chr(&HF0 - RBer)
-        MSComm1.Output = Sendestr
+        MSComm1.Output = Chr(&HF0 - RBer)
 
 
         ' Waits for the two-byte reply set by RThreshold, pumping messages. There is no timeout:
@@ -624,7 +617,7 @@ Partial Friend Class Mainform
         If Not received Then Exit Sub
         received = False
         ' Big-endian 16-bit value. Bytes 1 and 44 give 1·256 + 44 = 300.
-        messwert = CInt(Asc(Mid(Inputstr, 1, 1))) * 256 + CInt(Asc(Mid(Inputstr, 2, 1)))
+        messwert = Asc(Mid(Inputstr, 1, 1)) * 256 + Asc(Mid(Inputstr, 2, 1))
 
         ' Piecewise conversion per range. The split points (39, 365, 164, 100, 876) select the
         ' segment for each raw value.
@@ -645,14 +638,14 @@ Partial Friend Class Mainform
                 Widerstand = 4.26096 * messwert - 37.18813
             Else
                 ' For example, raw 500 gives 7800·500 / 1518 ≈ 2569 Ohm.
-                Widerstand = 7800 * messwert / CDbl(2018 - messwert)
+                Widerstand = 7800 * messwert / (2018 - messwert)
             End If
         Else
             If messwert <= 100 Then
                 Widerstand = 238.17999 * messwert - 1421.03425
             ElseIf messwert <= 876 Then
                 ' For example, raw 515 gives 515/515 · 217143 = 217143 Ohm.
-                Widerstand = messwert / CDbl(1030 - messwert)
+                Widerstand = messwert / (1030 - messwert)
                 Widerstand *= 217143
             Else
                 Widerstand = 35526.316 * messwert - 29742105

@@ -526,14 +526,10 @@ Partial Class Mainform
             received = False
 
             'Send Request for measurement values
-            Dim s As String = Chr(234)
-            MSComm1.Output = s
-            s = Chr(k)
-            MSComm1.Output = s
-            s = Chr(PotiByte)
-            MSComm1.Output = s
-            s = Chr(MessSet)
-            MSComm1.Output = s
+            MSComm1.Output = Chr(234)
+            MSComm1.Output = Chr(k)
+            MSComm1.Output = Chr(PotiByte)
+            MSComm1.Output = Chr(MessSet)
 
             'receive measurent values
             While Not received And connected
@@ -569,34 +565,26 @@ Partial Class Mainform
 
     'Converts Voltage 0-5V to binary 0-255 
     Private Function V2Bin(ByVal V As Single) As Byte
-        Dim tmp As Single
-        tmp = V * 255 / 5
         ' CByte rounds to nearest with ties to even, so V2Bin(0.95) = 48.45 gives 48, about 0.94
         ' V. Inputs above about 5.009 V exceed 255 and throw.
-        Return CByte(tmp)
+        Return CByte(V * 255 / 5)
     End Function
 
     'Converts binary 0-255 to Voltage 0-5V
     Private Function Bin2V(ByVal Bin As Byte) As Single
-        Dim tmp As Single
         ' Bin * 5 is computed as Integer, so 255 does not overflow; 48 gives 0.941 V.
-        tmp = CSng(Bin * 5 / 255)
-        Return tmp
+        Return CSng(Bin * 5 / 255)
     End Function
 
     'Converts voltage 0-5V to Wiper-pos 0-128
     Private Function V2Rset(ByVal V As Single) As Byte
-        Dim tmp As Single
         ' V2Rset(1) = 25.6, which rounds to position 26.
-        tmp = V * 128 / 5
-        Return CByte(tmp)
+        Return CByte(V * 128 / 5)
     End Function
 
     'Converts Wiper-Pos 0-128 to voltage 0-5V
     Private Function Rset2V(ByVal Rset As Byte) As Single
-        Dim tmp As Single
-        tmp = CSng(Rset * 5 / 128)
-        Return tmp
+        Return CSng(Rset * 5 / 128)
     End Function
 
     'Convert Resistance(Ohm) to Rh-WiperPos (linear)
@@ -616,9 +604,7 @@ Partial Class Mainform
 
     'Convert Rh-WiperPos (linear) to Resistance(Ohm) 
     Private Function Rhset2R(ByVal Rhset As Byte) As Single
-        Dim tmp As Single
-        tmp = 2200 + (128 - Rhset) * 50000 / 128
-        Return tmp
+        Return 2200 + (128 - Rhset) * 50000 / 128
     End Function
 
     'Convert Resistance(Ohm) to Rl-WiperPos (linear)
@@ -636,9 +622,7 @@ Partial Class Mainform
 
     'Convert Rl-WiperPos (linear) to Resistance(Ohm) 
     Private Function Rlset2R(ByVal Rlset As Byte) As Single
-        Dim tmp As Single
-        tmp = 2200 + (Rlset * 50000 / 128)
-        Return tmp
+        Return 2200 + (Rlset * 50000 / 128)
     End Function
     'Draws the measured points as a curve over the graph's picture, and keeps the scale for clicks
     Private Sub DrawGraph(ByVal pkt() As XYset, ByVal Graph As PictureBox, ByVal Nr As Byte)
@@ -722,10 +706,10 @@ Partial Class Mainform
 
             'Request Vf/Vr value from interface
             If R_DTest_15.Checked Then
-                s = CChar(Chr(1))
+                s = Chr(1)
                 Limit = 14.8 'Save Measuring limit
             Else
-                s = CChar(Chr(0))
+                s = Chr(0)
                 Limit = 38.3 'Save Measuring limit
             End If
             MSComm1.Output = s
