@@ -203,7 +203,6 @@ Partial Friend Class Mainform
     Private Sub B_LCKal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_LCKal.Click
         Dim Zeit0, Zeita As Double
         Dim wert As MessWert
-        Dim PI As Double = 3.141592653589793
 
         ' Stops timer polling so no tick talks to the port between the calibration steps. DoEvents
         ' lets pending messages run first.
@@ -233,7 +232,7 @@ Partial Friend Class Mainform
             C0l = CKl / ((Zeita ^ 2 / Zeit0 ^ 2) - 1)
             ' From T = 2π·√(L·C), L = (T/2π)^2 / C. With the plates shorted this gives the series
             ' zero inductance Ls0l.
-            Ls0l = (Zeit0 / (2 * PI)) ^ 2 / C0l
+            Ls0l = (Zeit0 / (2 * Math.PI)) ^ 2 / C0l
             MsgBox("Kurzschluss lösen! Messplatten freilassen!", , "Kalibrierung / Zero-Set")
             wert = GetTMessung(250)
             Thread.Sleep(300)
@@ -251,7 +250,7 @@ Partial Friend Class Mainform
             Zeita = wert.Zeit
             ' With the plates open the same relation gives the parallel inductance Lp0l. The Zeita
             ' read just before is not used.
-            Lp0l = (Zeit0 / (2 * PI)) ^ 2 / C0l
+            Lp0l = (Zeit0 / (2 * Math.PI)) ^ 2 / C0l
         ElseIf C_LC.Text = "Kondensator" Then
             MsgBox("Hardware auf C stellen! Bauteile von Messplatte entfernen", , "Kalibrierung / Zero-Set")
             wert = GetTMessung(250)
@@ -273,7 +272,7 @@ Partial Friend Class Mainform
             ' Same relation as for L: C0c is the stray capacitance found by adding CKc, and L0c is
             ' the tank inductance.
             C0c = CKc / ((Zeita / Zeit0) ^ 2 - 1)
-            L0c = (Zeit0 / (2 * PI)) ^ 2 / C0c
+            L0c = (Zeit0 / (2 * Math.PI)) ^ 2 / C0c
         ElseIf C_LC.Text = "Kapazitätsdiode" Then
             MsgBox("Hardware auf D stellen! Bauteile von Messplatte entfernen", , "Kalibrierung / Zero-Set")
             wert = GetTMessung(250)
@@ -293,7 +292,7 @@ Partial Friend Class Mainform
             ' Commands 250/249 calibrate at 0 V and 248/247 at 12 V, each with its own CK, C0 and
             ' L0.
             C0do = CKdo / ((Zeita / Zeit0) ^ 2 - 1)
-            L0do = (Zeit0 / (2 * PI)) ^ 2 / C0do
+            L0do = (Zeit0 / (2 * Math.PI)) ^ 2 / C0do
             wert = GetTMessung(248)
             Thread.Sleep(300)
             wert = GetTMessung(248)
@@ -309,7 +308,7 @@ Partial Friend Class Mainform
             End If
             Zeita = wert.Zeit
             C0dm = CKdm / ((Zeita / Zeit0) ^ 2 - 1)
-            L0dm = (Zeit0 / (2 * PI)) ^ 2 / C0dm
+            L0dm = (Zeit0 / (2 * Math.PI)) ^ 2 / C0dm
         Else
             MsgBox("Ich sollte hier gar nicht sein...", , "Kalibrierung / Zero-Set")
         End If
@@ -392,7 +391,6 @@ Partial Friend Class Mainform
     Private Sub calcL(ByVal messwert As MessWert)
         Dim wert As Double
         Dim AZ1, AZ2 As AnzeigeWert
-        Dim PI As Double = 3.141592653589793
         Dim Zeit As Double = GetZeit(messwert)
 
         ' Zeit above 20 µs is treated as out of range and shown as overflow.
@@ -405,7 +403,7 @@ Partial Friend Class Mainform
         Else
             ' Subtracts the series zero inductance, then removes the parallel Lp0l as a parallel
             ' branch: 1/L = 1/(Lraw − Ls0l) − 1/Lp0l.
-            wert = 1 / (1 / (((Zeit / (2 * PI)) ^ 2 / C0l) - Ls0l) - 1 / Lp0l)
+            wert = 1 / (1 / (((Zeit / (2 * Math.PI)) ^ 2 / C0l) - Ls0l) - 1 / Lp0l)
             ' Each N_LCadd step adds 10 nH.
             wert += N_LCadd.Value * 0.00000001
             AZ1 = GetAZ(wert, True)
@@ -423,7 +421,6 @@ Partial Friend Class Mainform
     Private Sub calcC(ByVal messwert As MessWert)
         Dim wert As Double
         Dim AZ1, AZ2 As AnzeigeWert
-        Dim PI As Double = 3.141592653589793
         Dim Zeit As Double = GetZeit(messwert)
         ' Zeit above 41.1 µs is treated as out of range.
         If messwert.OK = False Or Zeit > 0.0000411 Then
@@ -433,7 +430,7 @@ Partial Friend Class Mainform
             AZ2.Einheit = "u"
             wert = 0
         Else
-            wert = ((Zeit / (2 * PI)) ^ 2 / L0c) - C0c
+            wert = ((Zeit / (2 * Math.PI)) ^ 2 / L0c) - C0c
             ' Each N_LCadd step adds 1 pF.
             wert += N_LCadd.Value * 0.000000000001
             AZ1 = GetAZ(wert, True)
@@ -450,7 +447,6 @@ Partial Friend Class Mainform
     Private Sub calcD(ByVal messwert As MessWert)
         Dim wert As Double
         Dim AZ As AnzeigeWert
-        Dim PI As Double = 3.141592653589793
         Dim Zeit As Double = GetZeit(messwert)
 
         If messwert.OK = False Then
@@ -459,9 +455,9 @@ Partial Friend Class Mainform
             wert = 0
         Else
             If VInjOn = True Then
-                wert = ((Zeit / (2 * PI)) ^ 2 / L0dm) - C0dm
+                wert = ((Zeit / (2 * Math.PI)) ^ 2 / L0dm) - C0dm
             Else
-                wert = ((Zeit / (2 * PI)) ^ 2 / L0do) - C0do
+                wert = ((Zeit / (2 * Math.PI)) ^ 2 / L0do) - C0do
             End If
             wert += N_LCadd.Value * 0.000000000001
             AZ = GetAZ(wert, True)

@@ -68,7 +68,7 @@ Partial Class Mainform
         Dim ResultArray() As Byte
         Dim Pos As Integer
         Dim RL As Single = 52000
-        Dim RS As Single = 2200
+        Dim RS As Single = TTEST_RS
 
         SetPoti(V2Rset(1), True, True)
 
@@ -126,9 +126,9 @@ Partial Class Mainform
             For Ai = 1 To 6
                 If ResultArrayU(As1, Ai) < V2Bin(0.95) Then
                     V1 = Bin2V(ResultArrayR(As1, Ai)) ' V-Load
-                    I1 = (5 - V1) / RL
+                    I1 = (TTEST_V - V1) / RL
                     V2 = Bin2V(ResultArrayRh(As1, Ai))
-                    I2 = (5 - V2) / RS
+                    I2 = (TTEST_V - V2) / RS
                     ' Two load lines solve the source as V = Vd + Ri*I. Example: V1 = 0.70 V at RL
                     ' 51809 Ω gives I1 = 83 µA, and V2 = 0.75 V at RS 2200 Ω gives I2 = 1.93 mA.
                     ' That makes Ri = 0.05 / 0.00185 ≈ 27 Ω and Vd ≈ 0.70 V. Equal currents make
@@ -139,9 +139,9 @@ Partial Class Mainform
 
                     If ResultArrayU(Ai, As1) < V2Bin(0.95) Then
                         V1 = Bin2V(ResultArrayR(Ai, As1)) ' V-Load
-                        I1 = (5 - V1) / RL
+                        I1 = (TTEST_V - V1) / RL
                         V2 = Bin2V(ResultArrayRh(Ai, As1))
-                        I2 = (5 - V2) / RS
+                        I2 = (TTEST_V - V2) / RS
                         Rp = (V2 - V1) / (I2 - I1)       'Generator resistance
                         'Display resistances
                         If (Ri < Rp * 1.05 And Ri > Rp * 0.95) Or Vd < 0.05 Then
@@ -277,12 +277,12 @@ Partial Class Mainform
                 ' Rhset2R falls from 52200 Ω at position 0 to 2200 Ω at 128. The PNP branch uses
                 ' Rlset2R, which rises over the same range.
                 Rl = Rhset2R(set1)
-                Ib = (5 - Pio1) / Rl
-                Ic = Pio2 / 470 - Ib
+                Ib = (TTEST_V - Pio1) / Rl
+                Ic = Pio2 / TTEST_RL - Ib
             Else
                 Rl = Rlset2R(set1)
                 Ib = Pio1 / Rl
-                Ic = (5 - Pio2) / 470 - Ib
+                Ic = (TTEST_V - Pio2) / TTEST_RL - Ib
             End If
             If Ib = 0 Then
                 rBE = 0
@@ -358,24 +358,24 @@ Partial Class Mainform
         For set1 = 0 To 128
             SetPoti(set1, True, True)                                   'Set Emitter-Entry
             ' Rb + Radd is always 50000 Ω; position 64 splits it 25000 / 25000.
-            Rb = 50000 - 50000 / 128 * set1
-            Radd = 50000 - Rb
+            Rb = TTEST_RP - TTEST_RP / 128 * set1
+            Radd = TTEST_RP - Rb
             Dim messwerte() As Byte = GetMesswerte(B, C, r0, r1, r2, Messart)
             Pio1 = Bin2V(messwerte(Bu))
             Pio2 = Bin2V(messwerte(Bi))
             If NPN Then
                 Ueb = Pio1
-                Ib = (5 * Radd) - Ueb * Rb - Ueb * Radd
-                Ic = (5 - Pio2) / 470
+                Ib = (TTEST_V * Radd) - Ueb * Rb - Ueb * Radd
+                Ic = (TTEST_V - Pio2) / TTEST_RL
             Else
-                Ueb = 5 - Pio1
-                Ib = (5 * Rb) - Ueb * Rb - Ueb * Radd
-                Ic = Pio2 / 470
+                Ueb = TTEST_V - Pio1
+                Ib = (TTEST_V * Rb) - Ueb * Rb - Ueb * Radd
+                Ic = Pio2 / TTEST_RL
             End If
             ' For NPN this equals (Vth - Ueb) / (2200 + Rb*Radd/50000) with Vth = 5*Radd/50000.
             ' Example: position 64 and Ueb 0.70 V give 90000 / 735e6 ≈ 122 µA. The denominator
             ' never reaches zero, since Rb + Radd is fixed.
-            Ib = Ib / (2200 * Radd + 2200 * Rb + Radd * Rb)
+            Ib = Ib / (TTEST_RS * Radd + TTEST_RS * Rb + Radd * Rb)
             If Ib = 0 Then
                 hFE = 0
             Else
@@ -452,7 +452,7 @@ Partial Class Mainform
             Pio2 = Bin2V(messwerte(Gi))
             If NCh Then
                 Ugs = Pio1
-                Id = (5 - Pio2) / 470
+                Id = (TTEST_V - Pio2) / TTEST_RL
                 ' 999999 stands for no drain current and avoids dividing by zero. Example: Pio2 =
                 ' 4.0 V gives Id = 2.13 mA and rDS ≈ 1880 Ω.
                 If Id > 0 Then rDS = Pio2 / Id Else rDS = 999999
@@ -464,9 +464,9 @@ Partial Class Mainform
                     FVth = False
                 End If
             Else
-                Ugs = 5 - Pio1
-                Id = Pio2 / 470
-                If Id > 0 Then rDS = (5 - Pio2) / Id Else rDS = 999999
+                Ugs = TTEST_V - Pio1
+                Id = Pio2 / TTEST_RL
+                If Id > 0 Then rDS = (TTEST_V - Pio2) / Id Else rDS = 999999
                 ' P-channel takes the first step where Id falls below 250 µA.
                 If Id < 250 / 1000000 And FVth Then       'First occurrence Id<Id (Vth)
                     Vth = Ugs
@@ -590,39 +590,39 @@ Partial Class Mainform
     'Convert Resistance(Ohm) to Rh-WiperPos (linear)
     Private Function R2Rhset(ByVal R As Single) As Byte
         Dim tmp As Single
-        If R < 2200 Then
+        If R < TTEST_RS Then
             tmp = 128
-        ElseIf R > 52200 Then
+        ElseIf R > TTEST_RS + TTEST_RP Then
             tmp = 0
         Else
             ' Example: 52000 Ω gives 0.512, which rounds to position 1. Values outside 2200 to
             ' 52200 clamp to the end positions.
-            tmp = (52200 - R) * 128 / 50000
+            tmp = (TTEST_RS + TTEST_RP - R) * 128 / TTEST_RP
         End If
         Return CByte(tmp)
     End Function
 
     'Convert Rh-WiperPos (linear) to Resistance(Ohm) 
     Private Function Rhset2R(ByVal Rhset As Byte) As Single
-        Return 2200 + (128 - Rhset) * 50000 / 128
+        Return TTEST_RS + (128 - Rhset) * TTEST_RP / 128
     End Function
 
     'Convert Resistance(Ohm) to Rl-WiperPos (linear)
     Private Function R2Rlset(ByVal R As Single) As Byte
         Dim tmp As Single
-        If R < 2200 Then
+        If R < TTEST_RS Then
             tmp = 0
-        ElseIf R > 52200 Then
+        ElseIf R > TTEST_RS + TTEST_RP Then
             tmp = 128
         Else
-            tmp = (R - 2200) * 128 / 50000
+            tmp = (R - TTEST_RS) * 128 / TTEST_RP
         End If
         Return CByte(tmp)
     End Function
 
     'Convert Rl-WiperPos (linear) to Resistance(Ohm) 
     Private Function Rlset2R(ByVal Rlset As Byte) As Single
-        Return 2200 + (Rlset * 50000 / 128)
+        Return TTEST_RS + (Rlset * TTEST_RP / 128)
     End Function
     'Draws the measured points as a curve over the graph's picture, and keeps the scale for clicks
     Private Sub DrawGraph(ByVal pkt() As XYset, ByVal Graph As PictureBox, ByVal Nr As Byte)
