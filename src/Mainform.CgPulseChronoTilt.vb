@@ -120,16 +120,14 @@ Partial Friend Class Mainform
                 L_Status.Text = "Waiting"
                 Application.DoEvents()
 
-                ' The request byte is picked by exact item text, so renaming a combo item silently
-                ' sends no request. If nothing matches, Messung keeps its default value when
-                ' passed to calcT.
-                If C_Puls.Text = "Positiver Puls, max. 26ms" Then
+                ' If nothing matches, Messung keeps its default value when passed to calcT.
+                If C_Puls.Text = PULSPOS1U Then
                     Messung = GetTMessung(&HF6) ' Msg 246  Time
-                ElseIf C_Puls.Text = "Positiver Puls, max. 200ms" Then
+                ElseIf C_Puls.Text = PULSPOS3U Then
                     Messung = GetTMessung(&HF5) ' Msg 245  Time
-                ElseIf C_Puls.Text = "Negativer Puls, max. 26ms" Then
+                ElseIf C_Puls.Text = PULSNEG1U Then
                     Messung = GetTMessung(&HF4) ' Msg 244  Time
-                ElseIf C_Puls.Text = "Negativer Puls, max. 200ms" Then
+                ElseIf C_Puls.Text = PULSNEG3U Then
                     Messung = GetTMessung(&HF3) ' Msg 243  Time
                 Else
                 End If
@@ -245,15 +243,15 @@ Partial Friend Class Mainform
 
     Private Sub B_Neig_Click(ByVal sender As Object, ByVal e As EventArgs) Handles B_Neig.Click
         If connected = True Then
-            If B_Neig.Text = "Init/Start" Then
+            If B_Neig.Text = NEIGSTART Then
                 If LIS3DH_Init() = True Then
                     Timer1.Enabled = True
-                    B_Neig.Text = "Stop"
+                    B_Neig.Text = NEIGSTOP
                 End If
 
             Else
                 Timer1.Enabled = False
-                B_Neig.Text = "Init/Start"
+                B_Neig.Text = NEIGSTART
             End If
         End If
     End Sub
@@ -394,19 +392,9 @@ Partial Friend Class Mainform
         Dim index As Byte
         Dim row() As Object
 
-        ' The branches compare the combo text exactly. The same strings are tested in
-        ' R_TTest_Pol1_CheckedChanged, so both must stay in step.
-        If C_TTest.Text = "Durchgangsmatrix" Then
+        If C_TTest.Text = TTESTMATRIX Then
 
-            L_TTest.Text = "Liest Durchgangsmatrix in " _
-                          & "angegebenes File aus." _
-                          & vbCrLf _
-                          & "Tranisistortest-Extension muss angeschlossen sein." _
-                          & vbCrLf _
-                          & "R=Widerstand, D=Diode, PD=Diode mit Parallelwiderstand" _
-                          & vbCrLf _
-                          & "SD=Diode mit Serienwiderstand, " _
-                          & "SPD=Diode mit S- u. P-Widerstd."
+            L_TTest.Text = TTESTMATRIXHELP
             G_TTest.Visible = False
             L_TTest_1.Visible = False
             L_TTest_2.Visible = False
@@ -428,15 +416,9 @@ Partial Friend Class Mainform
             Next
             F_TTestMatrix.Show()
             F_TTestGraph.Hide()
-        ElseIf C_TTest.Text = "Bipolar Kollektor" Then
+        ElseIf C_TTest.Text = TTESTBIPOLK Then
 
-            L_TTest.Text = "Liest Bipolar-Kennlinien in " _
-                          & "angegebenes File aus." _
-                          & vbCrLf _
-                          & "Tranisistortest-Extension muss angeschlossen sein." _
-                          & vbCrLf _
-                          & "Tranisistor wird in Kollektorschaltung " _
-                          & "(nichtinvertierend) betrieben."
+            L_TTest.Text = TTESTBIPOLKHELP
             G_TTest.Visible = True
             R_TTest_Pol1.Text = "NPN"
             R_TTest_Pol2.Text = "PNP"
@@ -486,14 +468,8 @@ Partial Friend Class Mainform
             F_TTestGraph.Show()
             F_TTestMatrix.Hide()
 
-        ElseIf C_TTest.Text = "Bipolar Emitter" Then
-            L_TTest.Text = "Liest Bipolar-Kennlinien in " _
-                          & "angegebenes File aus." _
-                          & vbCrLf _
-                          & "Tranisistortest-Extension muss angeschlossen sein." _
-                          & vbCrLf _
-                          & "Tranisistor wird in Emitterschaltung " _
-                          & "(invertierend) betrieben."
+        ElseIf C_TTest.Text = TTESTBIPOLE Then
+            L_TTest.Text = TTESTBIPOLEHELP
             G_TTest.Visible = True
             R_TTest_Pol1.Text = "NPN"
             R_TTest_Pol2.Text = "PNP"
@@ -540,14 +516,8 @@ Partial Friend Class Mainform
             F_TTestGraph.Show()
             F_TTestMatrix.Hide()
 
-        ElseIf C_TTest.Text = "MOSFET" Then
-            L_TTest.Text = "Liest MOSFET-Kennlinien in " _
-                         & "angegebenes File aus." _
-                         & vbCrLf _
-                         & "Tranisistortest-Extension muss angeschlossen sein." _
-                         & vbCrLf _
-                         & "MOSFET wird in Sourceschaltung " _
-                         & "(invertierend) betrieben."
+        ElseIf C_TTest.Text = TTESTMOSFET Then
+            L_TTest.Text = TTESTMOSFETHELP
             G_TTest.Visible = True
             R_TTest_Pol1.Text = "n-Ch"
             R_TTest_Pol2.Text = "p-Ch"
@@ -605,7 +575,7 @@ Partial Friend Class Mainform
     ''' C_TTest_SelectedIndexChanged.
     ''' </summary>
     Private Sub R_TTest_Pol1_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles R_TTest_Pol1.CheckedChanged
-        If C_TTest.Text = "Bipolar Kollektor" Then
+        If C_TTest.Text = TTESTBIPOLK Then
             If R_TTest_Pol1.Checked = True Then
                 F_TTestGraph.P_Graph1.Image = My.Resources.npn_kol_Ue
                 F_TTestGraph.P_Graph2.Image = My.Resources.npn_kol_hFE
@@ -613,7 +583,7 @@ Partial Friend Class Mainform
                 F_TTestGraph.P_Graph1.Image = My.Resources.pnp_kol_Ue
                 F_TTestGraph.P_Graph2.Image = My.Resources.pnp_kol_hFE
             End If
-        ElseIf C_TTest.Text = "Bipolar Emitter" Then
+        ElseIf C_TTest.Text = TTESTBIPOLE Then
             If R_TTest_Pol1.Checked = True Then
                 F_TTestGraph.P_Graph1.Image = My.Resources.npn_emt_Ib
                 F_TTestGraph.P_Graph2.Image = My.Resources.npn_emt_Uc
@@ -621,7 +591,7 @@ Partial Friend Class Mainform
                 F_TTestGraph.P_Graph1.Image = My.Resources.pnp_emt_Ib
                 F_TTestGraph.P_Graph2.Image = My.Resources.pnp_emt_Uc
             End If
-        ElseIf C_TTest.Text = "MOSFET" Then
+        ElseIf C_TTest.Text = TTESTMOSFET Then
             If R_TTest_Pol1.Checked = True Then
                 F_TTestGraph.P_Graph1.Image = My.Resources.nFET_Id
                 F_TTestGraph.P_Graph2.Image = My.Resources.nFET_rDS

@@ -127,12 +127,8 @@ Partial Friend Class Mainform
         End If
     End Sub
 
-    ''' <summary>
-    ''' Branches compare the combo box text, so renaming an item there silently disables its branch
-    ''' here.
-    ''' </summary>
     Private Sub C_LC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_LC.SelectedIndexChanged
-        If C_LC.Text = "Induktivität" Then
+        If C_LC.Text = INDUKT Then
             L_LCEinh1.Text = "H"
             L_LCWert1.Text = "0,0"
             L_LCExpl1.Text = "Messwert:"
@@ -149,7 +145,7 @@ Partial Friend Class Mainform
             L_LCaddt.Visible = True
             L_LCadd.Visible = True
             N_LCadd.Visible = True
-        ElseIf C_LC.Text = "Kondensator" Then
+        ElseIf C_LC.Text = KONDEN Then
             L_LCEinh1.Text = "F"
             L_LCWert1.Text = "0,0"
             L_LCExpl1.Text = "Messwert:"
@@ -166,7 +162,7 @@ Partial Friend Class Mainform
             L_LCaddt.Visible = True
             L_LCadd.Visible = True
             N_LCadd.Visible = True
-        ElseIf C_LC.Text = "Kapazitätsdiode" Then
+        ElseIf C_LC.Text = KAPDIO Then
             L_LCEinh1.Text = "F"
             L_LCWert1.Text = "0,0"
             L_LCExpl1.Text = "Messwert @ 0V:"
@@ -183,7 +179,7 @@ Partial Friend Class Mainform
             L_LCaddt.Visible = True
             L_LCadd.Visible = True
             N_LCadd.Visible = True
-        ElseIf C_LC.Text = "Grundwerte ausmessen" Then
+        ElseIf C_LC.Text = AUSMES Then
             L_LCEinh1.Text = "s"
             L_LCWert1.Text = "0,0"
             L_LCExpl1.Text = "Messwert:"
@@ -209,7 +205,7 @@ Partial Friend Class Mainform
         Timer1.Enabled = False
         Application.DoEvents()
 
-        If C_LC.Text = "Induktivität" Then
+        If C_LC.Text = INDUKT Then
             MsgBox("Hardware auf L stellen! Messplatten kurzschließen!", , "Kalibrierung / Zero-Set")
             ' The first reading after selecting a command is overwritten. Only the second one,
             ' taken 300 ms later, is used.
@@ -251,7 +247,7 @@ Partial Friend Class Mainform
             ' With the plates open the same relation gives the parallel inductance Lp0l. The Zeita
             ' read just before is not used.
             Lp0l = (Zeit0 / (2 * Math.PI)) ^ 2 / C0l
-        ElseIf C_LC.Text = "Kondensator" Then
+        ElseIf C_LC.Text = KONDEN Then
             MsgBox("Hardware auf C stellen! Bauteile von Messplatte entfernen", , "Kalibrierung / Zero-Set")
             wert = GetTMessung(250)
             Thread.Sleep(300)
@@ -273,7 +269,7 @@ Partial Friend Class Mainform
             ' the tank inductance.
             C0c = CKc / ((Zeita / Zeit0) ^ 2 - 1)
             L0c = (Zeit0 / (2 * Math.PI)) ^ 2 / C0c
-        ElseIf C_LC.Text = "Kapazitätsdiode" Then
+        ElseIf C_LC.Text = KAPDIO Then
             MsgBox("Hardware auf D stellen! Bauteile von Messplatte entfernen", , "Kalibrierung / Zero-Set")
             wert = GetTMessung(250)
             Thread.Sleep(300)
@@ -329,13 +325,13 @@ Partial Friend Class Mainform
 
         If connected = False Then Exit Sub
 
-        If C_LC.Text = "Kondensator" Then
+        If C_LC.Text = KONDEN Then
             wert = GetTMessung(250)
             calcC(wert)
-        ElseIf C_LC.Text = "Induktivität" Then
+        ElseIf C_LC.Text = INDUKT Then
             wert = GetTMessung(250)
             calcL(wert)
-        ElseIf C_LC.Text = "Kapazitätsdiode" Then
+        ElseIf C_LC.Text = KAPDIO Then
             ' Each voltage is read on two ticks in a row. Vinj2 lets only the second be evaluated,
             ' and VInjOn then switches voltage. Sequence: 250 skip, 250 calc, 248 skip, 248 calc.
             If VInjOn = False Then
@@ -348,7 +344,7 @@ Partial Friend Class Mainform
                 VInjOn = Not VInjOn
             End If
             Vinj2 = Not Vinj2
-        ElseIf C_LC.Text = "Grundwerte ausmessen" Then
+        ElseIf C_LC.Text = AUSMES Then
             If R_LCStd.Checked = True Then
                 wert = GetTMessung(250)
             ElseIf R_LCKal.Checked = True Then
@@ -369,7 +365,7 @@ Partial Friend Class Mainform
     Private Function GetZeit(ByVal messwert As MessWert) As Double
         Dim i As Integer
         Dim mittel As Double
-        Dim k As Integer = If(C_LC.Text = "Kapazitätsdiode" And VInjOn, 1, 0)
+        Dim k As Integer = If(C_LC.Text = KAPDIO And VInjOn, 1, 0)
         If messwert.OK = True Then
             PraezPnt(k) += 1
             If PraezPnt(k) = PraezVals.GetLength(1) Then PraezPnt(k) = 0
@@ -511,7 +507,7 @@ Partial Friend Class Mainform
     End Sub
 
     Private Sub C_RC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_RC.SelectedIndexChanged
-        If C_RC.Text = "Widerstand" Then
+        If C_RC.Text = WIDERS Then
             L_RCEinh1.Text = "Ohm"
             L_RCWert1.Text = "0,0"
             L_RCExpl1.Text = "Messwert:"
@@ -524,7 +520,7 @@ Partial Friend Class Mainform
             Ck_RCProt.Visible = True
             RC_Group.Visible = True
             RC_RAuto.Checked = True
-        ElseIf C_RC.Text = "Kondensator" Then
+        ElseIf C_RC.Text = KONDEN Then
             L_RCEinh1.Text = "F"
             L_RCWert1.Text = "0,0"
             L_RCExpl1.Text = "Messwert:"
@@ -538,7 +534,7 @@ Partial Friend Class Mainform
             RC_Group.Visible = False
             L_RCWert1.ForeColor = Color.Black
             L_RCWert2.ForeColor = Color.Black
-        ElseIf C_RC.Text = "Leuchtdiode" Then
+        ElseIf C_RC.Text = LEDTXT Then
             L_RCEinh1.Text = "V"
             L_RCWert1.Text = "0,0"
             L_RCExpl1.Text = "Durchlassspannung:"
@@ -568,11 +564,11 @@ Partial Friend Class Mainform
 
         If connected = False Then Exit Sub
 
-        If C_RC.Text = "Widerstand" Then
+        If C_RC.Text = WIDERS Then
             RMessAnz()
-        ElseIf C_RC.Text = "Kondensator" Then
+        ElseIf C_RC.Text = KONDEN Then
             CgMessAnz()
-        ElseIf C_RC.Text = "Leuchtdiode" Then
+        ElseIf C_RC.Text = LEDTXT Then
             LEDMessAnz()
         Else
         End If

@@ -7,10 +7,10 @@ Partial Class Mainform
     'Executes Transistor tests
     Private Sub B_TTestExec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_TTestExec.Click
         ' Dispatch depends on the exact combo text; any other text does nothing.
-        If C_TTest.Text = "Durchgangsmatrix" Then 'passing matrix
+        If C_TTest.Text = TTESTMATRIX Then 'passing matrix
             TTestGetMatrix()
 
-        ElseIf C_TTest.Text = "Bipolar Kollektor" Then
+        ElseIf C_TTest.Text = TTESTBIPOLK Then
             Dim NPN As Boolean 'NPN/PNP-Flag
             If R_TTest_Pol1.Checked = True Then
                 NPN = True
@@ -24,7 +24,7 @@ Partial Class Mainform
             ' CByte rounds the NumericUpDown value and throws above 255.
             TTestGetBipolarK(NPN, CByte(N_TTest_1.Value), CByte(N_TTest_2.Value), CByte(N_TTest_3.Value))
 
-        ElseIf C_TTest.Text = "Bipolar Emitter" Then
+        ElseIf C_TTest.Text = TTESTBIPOLE Then
             Dim NPN As Boolean 'NPN/PNP-Flag
             If R_TTest_Pol1.Checked = True Then
                 NPN = True
@@ -37,7 +37,7 @@ Partial Class Mainform
             End If
             TTestGetBipolarE(NPN, CByte(N_TTest_1.Value), CByte(N_TTest_2.Value), CByte(N_TTest_3.Value))
 
-        ElseIf C_TTest.Text = "MOSFET" Then
+        ElseIf C_TTest.Text = TTESTMOSFET Then
             Dim NCh As Boolean
             If R_TTest_Pol1.Checked = True Then
                 NCh = True
