@@ -236,10 +236,6 @@ Module Declarations
 
     ' Testspannung
     Public Const TTEST_RL As Single = 470.0!
-    ''' <summary>
-    ''' The ! suffix makes each literal a Single, so these constants are typed Single rather than
-    ''' Double.
-    ''' </summary>
     Public Const TTEST_RS As Single = 2200.0!
     Public Const TTEST_RP As Single = 50000.0!
     Public Const TTEST_V As Single = 5.0!

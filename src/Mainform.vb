@@ -9,35 +9,16 @@ Partial Class Mainform
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Unlike the other controls, which are Friend, this button is Public and so can be reached
-    ''' from outside the assembly.
-    ''' </summary>
     Public WithEvents B_Connect As System.Windows.Forms.Button
-    ''' <summary>
-    ''' This port object is created by its field initializer, not by InitializeComponent. Being
-    ''' WithEvents, its events reach the Handles clauses of this class from construction on, and
-    ''' being Private, only this class can reach it.
-    ''' </summary>
     Private WithEvents MSComm1 As New MSCommLib.MSComm
 
-    ''' <summary>
-    ''' Starts as Nothing, not as an empty string, until first assigned.
-    ''' </summary>
     Dim Inputstr As String
     Dim filename As String
     Dim quelle As System.IO.FileStream
-    ''' <summary>
-    ''' Starts False, as does received.
-    ''' </summary>
     Dim connected As Boolean
     Dim received As Boolean
     Dim VInjOn As Boolean
     Dim Vinj2 As Boolean 'Limit für Vinj auf 24V oder 34V
-    ''' <summary>
-    ''' Until assigned, every calibration constant here and in the next three lines holds 0.0, the
-    ''' Double default.
-    ''' </summary>
     Dim C0c, L0c, CKc As Double 'Fühler-Kalibrierung
     Dim C0l, Ls0l, Lp0l, CKl As Double 'LC-Ausgang-Kalibrierung
     Dim C0do, L0do, CKdo As Double 'grosse Diode-Kalibrierung
@@ -59,8 +40,6 @@ Partial Class Mainform
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
-        ' MyBase.New must stay first. VB runs the field initializers right after it, so MSComm1
-        ' already exists when InitializeComponent runs.
         MyBase.New()
         InitializeComponent()
     End Sub
@@ -68,16 +47,11 @@ Partial Class Mainform
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
-        ' Disposing is False when this is reached from the finalizer. Managed objects such as
-        ' components may already be finalized then, so they are touched only on an explicit
-        ' Dispose.
         If Disposing Then
-            ' Guards the case where components was never assigned.
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
         End If
-        ' Runs on both paths, so the base form always releases its own resources.
         MyBase.Dispose(Disposing)
     End Sub
 
